@@ -44,11 +44,11 @@ Public Class Form1
         cn.Close()
 
         With ListBox1
+            .DisplayMember = "CODIGO"
+            .ValueMember = "CODIGO"
             ' Binding the DataSource fires SelectedIndexChanged, which loads the first product's
             ' details.
             .DataSource = ds.Tables("produtos").DefaultView
-            .DisplayMember = "CODIGO"
-            .ValueMember = "CODIGO"
         End With
 
         ' This throws if the produtos table has no rows.
@@ -117,7 +117,7 @@ Public Class Form1
 
         ' The picture path is built from the codigo. For example, code 123 loads IMAGENS\123a.jpg
         ' under the startup folder. Image.FromFile throws if that file does not exist.
-        PictureBox1.Image = Image.FromFile(Application.StartupPath & "\IMAGENS\" & ListBox1.Text & "a.jpg")
+        PictureBox1.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "IMAGENS", ListBox1.Text & "a.jpg"))
     End Sub
 
     Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
