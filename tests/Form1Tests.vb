@@ -51,8 +51,9 @@ Public Class Form1Tests
         Return form
     End Function
 
-    ' Chooses the folder in Form1's folder browser, presses the button, and answers the folder
-    ' browser and every MsgBox with their AcceptButton. Returns the messages shown.
+    ' Chooses the folder in Form1's folder browser, which opens on it, presses the button, and
+    ' answers the folder browser and every MsgBox with their AcceptButton. Returns the messages
+    ' shown, which Mono's message box keeps in its field msgbox_text.
     Private Function Press(ByVal form As Form1, ByVal button As Button, ByVal folder As String) As List(Of String)
         Dim messages As New List(Of String)
         Using answer As New Timer With {.Interval = 50}
