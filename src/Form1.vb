@@ -5,7 +5,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Saves the new code typed in TextBox1 for the product selected in ListBox1. The navigation
-    ''' buttons call this before moving the selection, so the save goes to the product being left.
+    ''' buttons call this before moving the selection, and OK before closing, so the save goes to the
+    ''' product being left.
     ''' </summary>
     Private Sub update_dados()
 
@@ -54,10 +55,11 @@ Public Class Form1
         ' This throws if the produtos table has no rows.
         ListBox1.SelectedIndex = 0
 
-        Label5.Text.ToUpper()
+        Label5.Text = Label5.Text.ToUpper()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        update_dados()
         Me.Close()
     End Sub
 
@@ -228,7 +230,7 @@ Public Class Form1
 
                 ListBox1.SelectedIndex = 0
 
-                Label5.Text.ToUpper()
+                Label5.Text = Label5.Text.ToUpper()
             Else
                 MsgBox("Caminho Inválido.")
             End If

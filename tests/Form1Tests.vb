@@ -176,12 +176,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub OkClosesTheWindow()
+    Public Sub OkSavesNewCodeAndClosesTheWindow()
         Lay("1")
         Using form As Form1 = Open()
+            form.TextBox1.Text = "C1"
             form.Button3.PerformClick()
             Assert.True(form.IsDisposed)
         End Using
+        Assert.Equal("C1", Codext(database, "1"))
     End Sub
 
 End Class
