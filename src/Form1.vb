@@ -37,7 +37,7 @@ Public Class Form1
         ' DISTINCT covers the codigo and id pair, so a codigo stored under two ids is listed
         ' twice.
         Dim query As String = "Select distinct codigo,id from produtos order by id"
-        Dim da As SqlCeDataAdapter = New SqlCeDataAdapter(query.ToString, cn)
+        Dim da As SqlCeDataAdapter = New SqlCeDataAdapter(query, cn)
         Dim ds As DataSet = New DataSet()
 
         cn.Open()
@@ -74,7 +74,7 @@ Public Class Form1
         Dim connString As String = "data source=" & (Application.StartupPath & "\LORMETRA.sdf")
         Dim cn As SqlCeConnection = New SqlCeConnection(connString)
         Dim query As String = "Select descr,tipo,codext from produtos where codigo=@codigo"
-        Dim da As SqlCeDataAdapter = New SqlCeDataAdapter(query.ToString, cn)
+        Dim da As SqlCeDataAdapter = New SqlCeDataAdapter(query, cn)
         da.SelectCommand.Parameters.AddWithValue("@codigo", ListBox1.Text)
         Dim ds As DataSet = New DataSet()
 
@@ -108,9 +108,9 @@ Public Class Form1
         End With
 
         codextlist.SelectedIndex = 0
-        Label1.Text = (descrlist.Text)
-        Label5.Text = (tipolist.Text)
-        TextBox1.Text = (codextlist.Text)
+        Label1.Text = descrlist.Text
+        Label5.Text = tipolist.Text
+        TextBox1.Text = codextlist.Text
         TextBox2.Text = ListBox1.Text
         '-----------
 
@@ -215,7 +215,7 @@ Public Class Form1
                 Dim connString As String = "data source=" & (Application.StartupPath & "\LORMETRA.sdf")
                 Dim cn As SqlCeConnection = New SqlCeConnection(connString)
                 Dim query As String = "Select distinct codigo,id from produtos order by id"
-                Dim da As SqlCeDataAdapter = New SqlCeDataAdapter(query.ToString, cn)
+                Dim da As SqlCeDataAdapter = New SqlCeDataAdapter(query, cn)
                 Dim ds As DataSet = New DataSet()
 
                 cn.Open()
